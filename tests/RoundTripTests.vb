@@ -47,14 +47,13 @@ Public Class RoundTripTests
         Dim benefit As New MonthlyFoodBenefit With {
             .BenefitBeginDate = #2026-12-01#, .BenefitEndDate = #2026-12-31#, .BenefitIsuuanceID = 123.45D}
         benefit.Foodbenefits.Add(New EBTHost.Foodbenefit())
-        benefit.Foodbenefits.Add(New EBTHost.Foodbenefit())
 
         Dim copy = RoundTrip(benefit)
 
         Assert.Equal(#2026-12-01#, copy.BenefitBeginDate.Value)
         Assert.Equal(#2026-12-31#, copy.BenefitEndDate)
         Assert.Equal(123.45D, copy.BenefitIsuuanceID)
-        Assert.Equal(2, copy.Foodbenefits.Count)
+        Assert.IsType(Of EBTHost.Foodbenefit)(Assert.Single(copy.Foodbenefits))
     End Sub
 
     <Fact()> _
